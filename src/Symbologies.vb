@@ -216,9 +216,9 @@ Public NotInheritable Class Symbologies
                 fromName = KnownSymbologies.Code39
             Case "Data Matrix"
                 fromName = KnownSymbologies.DataMatrix
-            Case "EAN-13"
+            Case "EAN-13", _ean13.Name
                 fromName = KnownSymbologies.EAN13
-            Case "EAN-8"
+            Case "EAN-8", _ean8.Name
                 fromName = KnownSymbologies.EAN8
             Case _gs1datamatrix.Name
                 fromName = KnownSymbologies.GS1DataMatrix
@@ -226,7 +226,7 @@ Public NotInheritable Class Symbologies
                 fromName = KnownSymbologies.GS1128
             Case "ITF"
                 fromName = KnownSymbologies.ITF
-            Case "ITF-14"
+            Case "ITF-14", _itf14.Name
                 fromName = KnownSymbologies.ITF14
             Case _qrcode.Name
                 fromName = KnownSymbologies.QRCode

@@ -32,6 +32,16 @@ Public Class SymbologiesTests
     End Sub
 
     <Fact>
+    Public Sub FromNameMapsEachDisplayNameBackAndKeepsTheHyphenedNames()
+        For Each s As KnownSymbologies In [Enum].GetValues(GetType(KnownSymbologies))
+            Assert.Equal(s, Symbologies.fromName(Symbologies.Name(s)))
+        Next
+        Assert.Equal(KnownSymbologies.EAN13, Symbologies.fromName("EAN-13"))
+        Assert.Equal(KnownSymbologies.EAN8, Symbologies.fromName("EAN-8"))
+        Assert.Equal(KnownSymbologies.ITF14, Symbologies.fromName("ITF-14"))
+    End Sub
+
+    <Fact>
     Public Sub TypTellsLinearFromMatrix()
         Assert.Equal(SymbologyTyp.Bar1D, Symbologies.Typ(KnownSymbologies.Code39))
         Assert.Equal(SymbologyTyp.Bar2D, Symbologies.Typ(KnownSymbologies.QRCode))
