@@ -1,5 +1,5 @@
 ''' <summary>
-''' One test a job of Symbologies, then the fall-backs to unknown.
+''' Tests of Symbologies: one for each lookup, then the fall-backs to unknown.
 ''' </summary>
 Public Class SymbologiesTests
 
